@@ -75,7 +75,7 @@ Partial Public Class Form1
     Public trackbox1
     Public temp As String = String.Empty
 
-    Public path As String = "C:\WG64"
+    Public path As String = If(Environment.GetEnvironmentVariable("WG64_PATH"), "C:\WG64")
     Public userpath As String = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile)
     Public testpath As String = "C:\"
     ''' <summary>
