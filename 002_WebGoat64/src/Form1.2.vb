@@ -210,9 +210,9 @@ SkipOpenFromShortCut:
         ' the current zoom.
         Try
             Dim result As Object = Nothing
-            Dim browserInstance As Object = WebBrowser1.ActiveXInstance
             zoompct = CInt(Val(zoomfactor))
-            trackbox1.value = zoompct
+            TrackBar1.Value = zoompct
+            Dim browserInstance As Object = WebBrowser1.ActiveXInstance
             browserInstance.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_DODEFAULT, zoompct)
         Catch ex As Exception
         End Try

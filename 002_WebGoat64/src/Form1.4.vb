@@ -204,12 +204,12 @@ Partial Public Class Form1
         Dim ActiveXInstance As Object
         Try
             ActiveXInstance = Nothing
-            ActiveXInstance = WebBrowser1.ActiveXInstance
             ' Val then CInt, so a saved "125" gives 125 (125%).
             zoompct = CInt(Val(originalzoom))
-            ' trackbox1 is late-bound. If this or ExecWB throws, the zoom command is skipped, but
+            TrackBar1.Value = zoompct
+            ' If the ActiveX instance or ExecWB throws, the zoom command is skipped, but
             ' TextBox2 and zoomfactor below are still updated.
-            trackbox1.value = zoompct
+            ActiveXInstance = WebBrowser1.ActiveXInstance
             ActiveXInstance.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_DODEFAULT, zoompct)
         Catch ex As Exception
         End Try

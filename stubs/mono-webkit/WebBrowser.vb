@@ -113,10 +113,12 @@ Namespace Mono.WebKit
         ''' <summary>
         ''' Records the address as the newest history entry, dropping those ahead of the current
         ''' one, and loads it. As a browser's address bar does, an address without a scheme is
-        ''' taken as http, a rooted path as a file, and what is no address at all gives a blank page.
+        ''' taken as http, a rooted path as a file, and what is no address at all (Nothing too)
+        ''' gives a blank page.
         ''' </summary>
         Private Sub Go(url As String)
             Dim target As Uri = Nothing
+            url = If(url, "")
             If url.Contains("://") OrElse url.StartsWith("about:") OrElse IO.Path.IsPathRooted(url) Then
                 Uri.TryCreate(url, UriKind.Absolute, target)
             Else
