@@ -16,6 +16,7 @@ Public Class WScriptShell
             box.Text = title
             box.FormBorderStyle = FormBorderStyle.FixedDialog
             box.StartPosition = FormStartPosition.CenterScreen
+            box.TopMost = True
             box.ClientSize = New Size(300, 110)
             message.Text = text
             message.SetBounds(12, 12, 276, 50)

@@ -50,6 +50,7 @@ Partial Public Class Form1
         Dim FaviconResponse As HttpWebResponse = FaviconRequest.GetResponse()
         Dim FaviconStream As IO.Stream = FaviconResponse.GetResponseStream()
         Dim Favicon As Image = Image.FromStream(FaviconStream)
+        FaviconResponse.Close()
         PictureBox29.Image = Favicon
         PictureBox29.SizeMode = PictureBoxSizeMode.StretchImage
 
