@@ -33,7 +33,7 @@ Public Class SpmTests
     <Fact>
     Public Sub SamplePasswordOpensTheShippedFile()
         OnUiThread(Sub()
-                       File.Copy(Path.Combine(NewRunFolder(), "data.spm"), Path.Combine(Folder(), "data.spm"))
+                       File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data.spm"), Path.Combine(Folder(), "data.spm"))
                        Assert.StartsWith("Sample entries" & vbLf & "mail.example.com", Open("sample").RichTextBox1.Text)
                    End Sub)
     End Sub
