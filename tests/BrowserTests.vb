@@ -140,7 +140,7 @@ Public Class BrowserTests
     End Sub
 
     <Fact>
-    Public Sub PictureViewerShowsThePicture()
+    Public Sub PictureViewerShowsThePictureAndCancels()
         OnUiThread(Sub()
                        Dim form = StartWebGoat()
                        Dim picture = Path.Combine(Home, "Pictures", Guid.NewGuid().ToString("N") & ".png")
@@ -151,6 +151,12 @@ Public Class BrowserTests
                        Loads(form, Sub() Press(form.PictureBox36))
                        File.Delete(picture)
                        Assert.Equal(picture, form.WebBrowser1.Url.LocalPath)
+                       ' Cancel, in a user's click order: MouseUp then loads its picture by a relative name.
+                       Cancel()
+                       Raise(form.PictureBox36, "MouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                       Press(form.PictureBox36)
+                       Raise(form.PictureBox36, "MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                       Assert.Equal(0, Unanswered)
                    End Sub)
     End Sub
 

@@ -60,6 +60,13 @@ Public Module UI
         replies.Enqueue(text)
     End Sub
 
+    Private ReadOnly Cancelled As New String("-"c, 1)
+
+    ''' <summary>The next modal dialog is cancelled.</summary>
+    Public Sub Cancel()
+        replies.Enqueue(Cancelled)
+    End Sub
+
     ''' <summary>How many queued answers no dialog has taken yet.</summary>
     Public ReadOnly Property Unanswered As Integer
         Get
@@ -73,8 +80,12 @@ Public Module UI
             If replies.Count > 0 Then
                 answered.Add(dialog)
                 Dim text = replies.Dequeue()
-                If text IsNot Nothing Then Editable(dialog).Text = text
-                dialog.AcceptButton.PerformClick()
+                If text Is Cancelled Then
+                    dialog.CancelButton.PerformClick()
+                Else
+                    If text IsNot Nothing Then Editable(dialog).Text = text
+                    dialog.AcceptButton.PerformClick()
+                End If
             ElseIf Not waiting.ContainsKey(dialog) Then
                 waiting(dialog) = Date.Now
             ElseIf Date.Now > waiting(dialog).AddSeconds(10) Then

@@ -52,7 +52,7 @@ Partial Public Class Form1
         Dim openFileDialog1 As New OpenFileDialog()   'Initialize the dialog
         openFileDialog1.InitialDirectory = picpath  'Set the initial directory
         openFileDialog1.Filter = " jpg files (*.jpg)|*.jpg| png files (*.png)|*.png| bmp files (*.bmp)|*.bmp"  'Set the filters
-        If openFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If openFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Directory.SetCurrentDirectory(path) : Exit Sub
         WebBrowser1.Navigate(openFileDialog1.FileName)
         Directory.SetCurrentDirectory(path)
 

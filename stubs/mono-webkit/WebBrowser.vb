@@ -78,7 +78,7 @@ Namespace Mono.WebKit
                 Case "Stop" : pending = Nothing
                 Case "Home" : Go("about:blank")
                 Case "Go"
-                    If TypeOf args(0) Is String Then Go(CStr(args(0))) Else Move(CInt(args(0)) + If(args.Length > 1 AndAlso CBool(args(1)), current, 0))
+                    If method.GetParameters()(0).ParameterType Is GetType(String) Then Go(CStr(args(0))) Else Move(CInt(args(0)) + If(args.Length > 1 AndAlso CBool(args(1)), current, 0))
                 Case "Open"
                     ' A page's request for a new window: the status shows the address and the host
                     ' is asked; this engine has no second window to open.
