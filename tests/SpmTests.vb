@@ -22,8 +22,9 @@ Public Class SpmTests
         Return form
     End Function
 
+    ''' <summary>Unlocks with the password as a user must (a new folder has no data.spm yet), then saves the text.</summary>
     Private Shared Sub Save(text As String, password As String)
-        Dim form = Open()
+        Dim form = Open(password)
         form.RichTextBox1.Text = text
         Answer(password)
         form.Button2.PerformClick()
@@ -46,7 +47,9 @@ Public Class SpmTests
                        Save(text, "Key-1")
                        Assert.Equal({"data.spm"}, Directory.GetFiles(work).Select(AddressOf Path.GetFileName))
                        Assert.Equal(text, Open("Key-1").RichTextBox1.Text)
-                       Assert.NotEqual(text, Open("Kez-2").RichTextBox1.Text)
+                       ' While the text is open, no plain copy of it stays on disk.
+                       Assert.Equal({"data.spm"}, Directory.GetFiles(work).Select(AddressOf Path.GetFileName))
+                       Assert.NotEqual(text, Open("x").RichTextBox1.Text)
                        ' Saving again without a new password keeps the one it was opened with.
                        Dim form = Open("Key-1")
                        form.RichTextBox1.Text = "changed"
@@ -73,6 +76,10 @@ Public Class SpmTests
                        Dim work = Folder()
                        Save("", "pw")
                        Assert.Empty(Directory.GetFiles(work))
+                       Save("kept", "pw")
+                       Save("", "pw")
+                       Assert.Equal({"data.spm"}, Directory.GetFiles(work).Select(AddressOf Path.GetFileName))
+                       Assert.Equal("kept", Open("pw").RichTextBox1.Text)
                    End Sub)
     End Sub
 

@@ -27,6 +27,8 @@ Public Class Form1
             ch = Asc(Mid(keytext, i, 1))
             keylen = keylen + ch
         Next
+        ' No data.spm yet, or an empty one: the editor starts empty and Close and Save writes the file.
+        If Not My.Computer.FileSystem.FileExists(tempfile) OrElse FileLen(tempfile) = 0 Then Exit Sub
         tail = My.Computer.FileSystem.ReadAllText(tempfile, System.Text.Encoding.UTF8)
         Dim yo As Long = Len(tail)
         window = tail
@@ -85,7 +87,9 @@ finish:
                         End If
                         ch = finalhexno - keylen - count - midtail
                         midtail = ch
-                        symbol = Chr(ch)
+                        ' A wrong password gives codes beyond one byte; they wrap, so the text comes out
+                        ' garbled instead of stopping SPM.
+                        symbol = Chr(ch And 255)
                         writer1.Write(symbol.ToString)
                     Next string1
                 End Using
@@ -95,6 +99,7 @@ finish:
         Using reader As New System.IO.StreamReader(tempfile1)
             RichTextBox1.Text = reader.ReadToEnd()
         End Using
+        My.Computer.FileSystem.DeleteFile(tempfile1)
     End Sub
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim symbol, symbol1, head, window, rev, bufferwindow As String
