@@ -23,7 +23,11 @@ Public Class BrowserTests
                            Using icon As New Bitmap(5, 5)
                                icon.Save(Path.Combine(form.path, "not secure.png"))
                            End Using
-                           Visit(form, site.Root.Substring(7) & "typed")
+                           ' A key typed while the page loads does not navigate.
+                           Loads(form, Sub()
+                                           Type(form, site.Root.Substring(7) & "typed", Keys.Enter)
+                                           Type(form, "t", Keys.T)
+                                       End Sub)
                            Assert.Equal(site.Root & "typed", form.TextBox1.Text)
                            Assert.True(site.Asked("/typed/favicon.ico"))
                            Assert.Equal(8, form.PictureBox29.Image.Width)
@@ -57,6 +61,7 @@ Public Class BrowserTests
                            form.TextBox1.Text = site.Root & "stopped"
                            Press(form.PictureBox8)
                            Press(form.PictureBox18)
+                           Assert.Equal(site.Root & "stopped", form.url(form.history))
                            Dim until = Date.Now.AddSeconds(1)
                            Pump(Function() Date.Now > until)
                            Assert.False(site.Asked("/stopped/favicon.ico"))
@@ -112,7 +117,9 @@ Public Class BrowserTests
                            form.ListBox1.SelectedIndex = 0
                            Loads(form, Sub() Press(form.ListBox1))
                            Assert.Equal(2, site.Requests.Where(Function(r) r = "/recent/favicon.ico").Count())
-                           Press(form.TextBox1)
+                           ' After a visit the list is read without its quotes; typing shows the entries.
+                           Visit(form, site.Root & "again")
+                           form.TextBox1.Text = "C"
                            form.ListBox1.SelectedIndex = 0
                            Press(form.ListBox1)
                            Assert.Equal({"""Clear This List""", """Close This List"""}, File.ReadAllLines(list))

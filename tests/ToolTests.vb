@@ -67,6 +67,12 @@ Public Class ToolTests
                        form.TrackBar1.Value = 300
                        Raise(form.TrackBar1, "Scroll")
                        Assert.Equal("300", form.TextBox2.Text)
+                       ' A saved zoom that is no number is passed over.
+                       form.TextBox2.Text = "abc"
+                       Press(form.PictureBox38)
+                       Raise(form.TextBox2, "DoubleClick")
+                       Raise(form.TextBox2, "Leave")
+                       Assert.Equal("100", form.TextBox2.Text)
                        Press(form.PictureBox11)
                        Assert.True(form.TrackBar1.Visible AndAlso form.PictureBox11.Image.RawFormat.Equals(ImageFormat.Jpeg))
                        Press(form.PictureBox11)

@@ -61,6 +61,7 @@ Partial Public Class Form1
 
         GoTo Label2
 Label1:
+        If FaviconResponse IsNot Nothing Then FaviconResponse.Close()
 
         If Mid(url(history), 1, 5) = "https" Then PictureBox33.Image = Bitmap.FromFile("secure.png")
         If Mid(url(history), 1, 5) = "http:" Then PictureBox33.Image = Bitmap.FromFile("not secure.png")
@@ -199,7 +200,7 @@ SkipOpenFromShortCut:
 
     Private Sub Zoom()
         ' zoom.txt is re-read on every call, so edits apply at the next page load.
-        If File.Exists("zoom.txt") Then originalzoom = CInt(My.Computer.FileSystem.ReadAllText("zoom.txt"))
+        If File.Exists("zoom.txt") Then originalzoom = Val(My.Computer.FileSystem.ReadAllText("zoom.txt"))
         zoomfactor = CStr(originalzoom)
         ' Only 1 to 999 percent is accepted; anything else resets to 100.
         If Val(zoomfactor) < 1 Or Val(zoomfactor) > 999 Then

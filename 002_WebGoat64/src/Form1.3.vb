@@ -232,7 +232,7 @@ Partial Public Class Form1
             Using outputFile As New StreamWriter(dlg.FileName)
                 ' Stores the address twice, after BASEURL= and InternetShortcutURL=, with lines
                 ' separated by a lone carriage return.
-                shitstring = "[DEFAULT]" + vbCr + "BASEURL=" + TextBox1.Text + vbCr + "{C48F5D11-D4C9-4CC3-BE44-062B9E219CCD}" + vbCr + "InternetShortcutURL=" + TextBox1.Text + "IconIndex=0"
+                shitstring = "[DEFAULT]" + vbCr + "BASEURL=" + TextBox1.Text + vbCr + "{C48F5D11-D4C9-4CC3-BE44-062B9E219CCD}" + vbCr + "InternetShortcutURL=" + TextBox1.Text + vbCr + "IconIndex=0"
                 outputFile.Write(shitstring)
             End Using
         End If
@@ -273,8 +273,7 @@ Partial Public Class Form1
         history = history + 1 'add 1 to url() array so that history is properly maintained
         PictureBox29.Image = Image.FromFile("Inception.bmp")
         WebBrowser1.Navigate(TextBox1.Text) 'navigates to whatever is typed in url box
-        TextBox1.Text = WebBrowser1.Url.AbsoluteUri.ToString 'shows the actual Name of the page
-        url(history) = TextBox1.Text
+        url(history) = TextBox1.Text ' DocumentCompleted puts the actual Name of the page in both
     End Sub
 
     Private Sub textBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
@@ -287,35 +286,30 @@ Partial Public Class Form1
             history = history + 1 'add 1 to url() array so that history is properly maintained
             TextBox1.Text = TextBox1.Text + ".com" ' modify the textbox with the correct ending 
             WebBrowser1.Navigate(TextBox1.Text) 'navigate to that page
-            TextBox1.Text = WebBrowser1.Url.AbsoluteUri.ToString 'change textbox1 to actual title of page
             url(history) = TextBox1.Text
             legiturl = True
         ElseIf e.Modifiers = Keys.Control AndAlso e.KeyCode = Keys.N Then 'if user has ctrl-n
             history = history + 1 'add 1 to url() array so that history is properly maintained
             TextBox1.Text = TextBox1.Text + ".net" ' modify the textbox with the correct ending 
             WebBrowser1.Navigate(TextBox1.Text) 'navigate to that page
-            TextBox1.Text = WebBrowser1.Url.AbsoluteUri.ToString  'change textbox1 to actual title of page
             url(history) = TextBox1.Text
             legiturl = True
         ElseIf e.Modifiers = Keys.Control AndAlso e.KeyCode = Keys.O Then ' if the user has hit ctrl-o
             history = history + 1 'add 1 to url() array so that history is properly maintained
             TextBox1.Text = TextBox1.Text + ".org" ' modify the textbox with the correct ending 
             WebBrowser1.Navigate(TextBox1.Text) 'navigate to that page
-            TextBox1.Text = WebBrowser1.Url.AbsoluteUri.ToString  'change textbox1 to actual title of page
             url(history) = TextBox1.Text
             legiturl = True
         ElseIf e.Modifiers = Keys.Control AndAlso e.KeyCode = Keys.G Then ' if the user has hit ctrl-g
             history = history + 1 'add 1 to url() array so that history is properly maintained
             TextBox1.Text = TextBox1.Text + ".gov" ' modify the textbox with the correct ending 
             WebBrowser1.Navigate(TextBox1.Text) 'navigate to that page
-            TextBox1.Text = WebBrowser1.Url.AbsoluteUri.ToString  'change textbox1 to actual title of page
             url(history) = TextBox1.Text
             legiturl = True
         ElseIf e.Modifiers = Keys.Control AndAlso e.KeyCode = Keys.E Then ' if the user hits ctrl-e
             history = history + 1 'add 1 to url() array so that history is properly maintained
             TextBox1.Text = TextBox1.Text + ".edu" ' modify the textbox with the correct ending 
             WebBrowser1.Navigate(TextBox1.Text) 'navigate to that page
-            TextBox1.Text = WebBrowser1.Url.AbsoluteUri.ToString  'change textbox1 to actual title of page
             url(history) = TextBox1.Text
             legiturl = True
         Else
@@ -326,17 +320,15 @@ Partial Public Class Form1
                     If Mid(TextBox1.Text, i, 1) = "." Then legiturl = True
                 Next
             End If
-            ' Nothing here sets legiturl back to False, so once it is True this branch runs on
-            ' every later key press in the box.
-            If legiturl = True Then 'if they have typed .com, .org, .net, .edu or .gov let the browser decide
+            ' legiturl stays True until the page completes, so only Enter navigates here.
+            If legiturl = True And e.KeyCode = Keys.Enter Then 'if they have typed .com, .org, .net, .edu or .gov let the browser decide
                 history = history + 1 'complete url in textbox1, navigate to that page, 
                 WebBrowser1.Navigate(TextBox1.Text)
-                TextBox1.Text = WebBrowser1.Url.AbsoluteUri.ToString  'change textbox1 to actual title of page
                 url(history) = TextBox1.Text
             ElseIf e.KeyCode = Keys.Enter And legiturl = False Then  'otherwise search for it
-                ' Reached only by Enter on text with no "."; the text is placed in the query as
-                ' typed.
-                WebBrowser1.Navigate("https://www.google.com/?=" + TextBox1.Text + "&" + TextBox1.Text + "&q=" + TextBox1.Text + "#q=" + TextBox1.Text)
+                ' Reached only by Enter on text with no "."; the text is escaped into the query.
+                Dim search As String = Uri.EscapeDataString(TextBox1.Text)
+                WebBrowser1.Navigate("https://www.google.com/?=" + search + "&" + search + "&q=" + search + "#q=" + search)
             End If
         End If
         ' Any key press in the box hides the recent-address list that a click opened.
@@ -471,6 +463,8 @@ Partial Public Class Form1
         ' CopyFromScreen copies what is on screen at that moment, so any window covering the
         ' browser appears in the saved image.
         g.CopyFromScreen(p, New Point(0, 0), b.Size, CopyPixelOperation.SourceCopy)
+        g.Dispose()
+        If PictureBox24.Image IsNot Nothing Then PictureBox24.Image.Dispose()
         PictureBox24.Image = z
 
         Dim dlg As New SaveFileDialog

@@ -198,11 +198,10 @@ Partial Public Class Form1
     ''' Restores the zoom saved by PictureBox38_Click from zoom.txt.
     ''' </summary>
     Private Sub ResetOriginalZoom(sender As Object, e As EventArgs) Handles TextBox2.DoubleClick
-        ' zoom.txt must hold a whole number. The conversion into the Integer field runs before the
-        ' Try.
-        originalzoom = My.Computer.FileSystem.ReadAllText("zoom.txt")
+        ' A missing zoom.txt, or one that is not a whole number, leaves originalzoom as it was.
         Dim ActiveXInstance As Object
         Try
+            originalzoom = My.Computer.FileSystem.ReadAllText("zoom.txt")
             ActiveXInstance = Nothing
             ' Val then CInt, so a saved "125" gives 125 (125%).
             zoompct = CInt(Val(originalzoom))
@@ -389,9 +388,8 @@ Partial Public Class Form1
             ListBox1.Items.Clear()
             firstchar = TextBox1.Text
             For stop1 = 1 To totalurls
-                ' Only the first character of each stored entry is compared with the whole text
-                ' box contents.
-                If Mid(lblist(stop1), 1, 1) = firstchar Then ListBox1.Items.Add(lblist(stop1))
+                ' Each stored entry is shown when it begins with the text typed so far.
+                If Mid(lblist(stop1), 1, Len(firstchar)) = firstchar Then ListBox1.Items.Add(lblist(stop1))
             Next
         Catch ex As Exception
         End Try
@@ -404,8 +402,9 @@ Partial Public Class Form1
 
             ' url(history) restores the address at the current history position, so url must hold
             ' that index.
-            If ListBox1.SelectedItem = Chr(34) & "Close This List" & Chr(34) Then TextBox1.Text = url(history) : ListBox1.Items.Clear() : ListBox1.Visible = False : Exit Sub
-            If ListBox1.SelectedItem = Chr(34) & "Clear This List" & Chr(34) Then Clear_URL_List() : TextBox1.Text = url(history) : Exit Sub
+            ' Entries read by Refresh_lblist have lost their quotes, so the quotes are not compared.
+            If Replace(ListBox1.SelectedItem, Chr(34), "") = "Close This List" Then TextBox1.Text = url(history) : ListBox1.Items.Clear() : ListBox1.Visible = False : Exit Sub
+            If Replace(ListBox1.SelectedItem, Chr(34), "") = "Clear This List" Then Clear_URL_List() : TextBox1.Text = url(history) : Exit Sub
             WebBrowser1.Navigate(Me.ListBox1.SelectedItem)
 
 

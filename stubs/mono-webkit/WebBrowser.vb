@@ -35,7 +35,8 @@ Namespace Mono.WebKit
     ''' fetches nothing: it keeps the history of the addresses it is sent to and, for each load,
     ''' raises with that address the events that Mono's WebBrowser turns into Navigating, Navigated,
     ''' StatusText, EncryptionLevel and DocumentCompleted. A load finishes once the caller is back
-    ''' in the message loop. Members it does not know give their type's default.
+    ''' in the message loop; until then Url is still the last finished page's address, as in a
+    ''' browser. Members it does not know give their type's default.
     ''' </summary>
     Public Class Engine
         Inherits RealProxy
@@ -44,6 +45,7 @@ Namespace Mono.WebKit
         Private ReadOnly history As New List(Of String)
         Private current As Integer = -1
         Private pending As String
+        Private shown As String
         Private context As SynchronizationContext
         Private offline As Boolean
         Private ReadOnly handlers As New Dictionary(Of String, [Delegate])
@@ -68,7 +70,7 @@ Namespace Mono.WebKit
                 Case "Load" : context = SynchronizationContext.Current : result = True
                 Case "get_Initialized" : result = True
                 Case "get_Navigation", "get_Window", "get_Document", "get_Parent", "get_Top" : result = GetTransparentProxy()
-                Case "get_Url" : result = If(current < 0, Nothing, history(current))
+                Case "get_Url" : result = shown
                 Case "get_CanGoBack" : result = current > 0
                 Case "get_CanGoForward" : result = current < history.Count - 1
                 Case "get_HistoryCount" : result = history.Count
@@ -143,6 +145,7 @@ Namespace Mono.WebKit
             Dim address = CStr(state)
             If address <> pending Then Return
             pending = Nothing
+            shown = address
             Raise("LoadStarted", New LoadStartedEventArgs(address, ""))
             Raise("LoadCommited", New LoadCommitedEventArgs(address))
             Raise("StatusChanged", New StatusChangedEventArgs(address, 0))
