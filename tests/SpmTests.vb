@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 Imports Spm = WindowsApplication1.Form1
 
-''' <summary>SPM (001_WindowsApplication1) through its own Form1 and buttons, in a temporary working folder.</summary>
+''' <summary>SPM (WindowsApplication1) through its own Form1 and buttons, in a temporary working folder.</summary>
 Public Class SpmTests
 
     Private Shared Function Folder() As String
