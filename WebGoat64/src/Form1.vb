@@ -4,7 +4,6 @@ Imports System.Windows.Forms
 Imports System.IO
 Imports Accessibility
 Imports System.Xml.XPath
-Imports clsMSHTML
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports Microsoft.Win32
 Imports System.ComponentModel
@@ -69,10 +68,6 @@ Partial Public Class Form1
     Public pbw As Integer
     Public pwidth As String
     Public factor As Decimal
-    ''' <summary>
-    ''' With no As clause these fields are Object, so every use of them is late-bound.
-    ''' </summary>
-    Public trackbox1
     Public temp As String = String.Empty
 
     Public path As String = If(Environment.GetEnvironmentVariable("WG64_PATH"), "C:\WG64")
@@ -110,7 +105,7 @@ Partial Public Class Form1
     Public doy As String = String.Empty
 
     ''' <summary>
-    ''' Also Object, so whatever is stored here keeps its own runtime type.
+    ''' With no As clause this field is Object, so whatever is stored here keeps its own runtime type.
     ''' </summary>
     Public intVersion
     Public trial As Boolean = True
