@@ -43,9 +43,9 @@ Partial Public Class Form1
         Dim FaviconLink As String = ""
         FaviconLink = (url(history) & "/favicon.ico")
         SuppressScriptErrorsOnly(WebBrowser1)
-        ' Any failure fetching the icon or decoding it as an image jumps to Label1, which still
+        ' Any failure fetching the icon or decoding it as an image jumps to NoFavicon, which still
         ' sets the security icon and shows Inception.bmp instead.
-        On Error GoTo Label1
+        On Error GoTo NoFavicon
         Dim FaviconRequest As WebRequest = WebRequest.Create(FaviconLink)
         Dim FaviconResponse As HttpWebResponse = FaviconRequest.GetResponse()
         Dim FaviconStream As IO.Stream = FaviconResponse.GetResponseStream()
@@ -59,8 +59,8 @@ Partial Public Class Form1
         If Mid(url(history), 1, 5) = "https" Then PictureBox33.Image = Bitmap.FromFile("secure.png")
         If Mid(url(history), 1, 5) = "http:" Then PictureBox33.Image = Bitmap.FromFile("not secure.png")
 
-        GoTo Label2
-Label1:
+        GoTo FaviconDone
+NoFavicon:
         If FaviconResponse IsNot Nothing Then FaviconResponse.Close()
 
         If Mid(url(history), 1, 5) = "https" Then PictureBox33.Image = Bitmap.FromFile("secure.png")
@@ -69,7 +69,7 @@ Label1:
         PictureBox29.Image = Bitmap.FromFile("Inception.bmp")
         File.Delete("lastpage.txt")
 
-Label2:
+FaviconDone:
 #End Region
 
         Dim enctext As String
@@ -133,7 +133,7 @@ NoFile:
                 temp = args
                 y = Len(temp)
                 loadpage = Mid(temp, 6, (y - 5))
-                GoTo Skip3
+                GoTo OpenFirstPage
             End If
 
             If Mid(args, x - 3, 4) = ".URL" Or Mid(args, x - 3, 4) = ".url" Then
@@ -144,28 +144,28 @@ NoFile:
                     parm = LineInput(1)
                     page(linecount) = parm
                     ' Drops the first 8 characters of the BASE line.
-                    If Mid(page(linecount), 1, 4) = "BASE" Then temp = page(linecount) : loadpage = Mid(temp, 9, Len(temp) - 8) : GoTo skip1
-                    If Mid(page(linecount), 1, 4) = "URL=" Then temp = page(linecount) : loadpage = Mid(temp, 5, Len(temp) - 4) : GoTo skip1
+                    If Mid(page(linecount), 1, 4) = "BASE" Then temp = page(linecount) : loadpage = Mid(temp, 9, Len(temp) - 8) : GoTo ShortcutRead
+                    If Mid(page(linecount), 1, 4) = "URL=" Then temp = page(linecount) : loadpage = Mid(temp, 5, Len(temp) - 4) : GoTo ShortcutRead
                 End While
-skip1:
+ShortcutRead:
                 FileClose(1)
                 If Mid(temp, 1, 4) <> "URL=" Then loadpage = Mid(temp, 9, Len(temp) - 8)
-                GoTo Skip3
+                GoTo OpenFirstPage
             End If
         End If
 
-        Dim Countdown As Integer = 0
+        Dim i As Integer = 0
         ' OpenFromShortcut is called once for each percent sign in args.
-        For Countdown = 1 To Len(args)
-            If Mid(args, Countdown, 1) = "%" Then OpenFromShortcut()
-        Next Countdown
+        For i = 1 To Len(args)
+            If Mid(args, i, 1) = "%" Then OpenFromShortcut()
+        Next i
 
         If Mid(args, 1, 2) = ":\" Then OpenFromShortcut() : GoTo SkipOpenFromShortCut
         If Mid(args, 1, 4) = "http" Then loadpage = args
         If Mid(args, 2, 4) = "http" Then OpenFromShortcut() : GoTo SkipOpenFromShortCut
         If args <> "" Then loadpage = args
 
-Skip3:
+OpenFirstPage:
         Directory.SetCurrentDirectory(path)
         homepage = My.Computer.FileSystem.ReadAllText("homepage.txt")
         ' Precedence is command line, then lastpage.txt, then homepage.txt, with Google as the

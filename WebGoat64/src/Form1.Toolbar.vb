@@ -63,7 +63,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub TextBox_2Leave(sender As Object, e As EventArgs) Handles TextBox2.Leave
+    Private Sub TextBox2_Leave(sender As Object, e As EventArgs) Handles TextBox2.Leave
         ' An emptied box is refilled with the last zoomfactor; setting Text raises TextChanged,
         ' which applies that zoom again.
         If TextBox2.Text = "" Then
@@ -232,8 +232,8 @@ Partial Public Class Form1
             Using outputFile As New StreamWriter(dlg.FileName)
                 ' Stores the address twice, after BASEURL= and InternetShortcutURL=, with lines
                 ' separated by a lone carriage return.
-                shitstring = "[DEFAULT]" + vbCr + "BASEURL=" + TextBox1.Text + vbCr + "{C48F5D11-D4C9-4CC3-BE44-062B9E219CCD}" + vbCr + "InternetShortcutURL=" + TextBox1.Text + vbCr + "IconIndex=0"
-                outputFile.Write(shitstring)
+                shortcutstring = "[DEFAULT]" + vbCr + "BASEURL=" + TextBox1.Text + vbCr + "{C48F5D11-D4C9-4CC3-BE44-062B9E219CCD}" + vbCr + "InternetShortcutURL=" + TextBox1.Text + vbCr + "IconIndex=0"
+                outputFile.Write(shortcutstring)
             End Using
         End If
         Directory.SetCurrentDirectory(path)
@@ -427,9 +427,8 @@ Partial Public Class Form1
 
 
         ws = CreateObject("WScript.Shell")
-        ' bla is the number of seconds before the popup closes by itself.
-        Dim bla As Integer = 3
-        Dim Answer = ws.Popup("Web Goat by Alex Sample" & vbLf & vbCr & "Copyright 2014", bla, "Welcome!", -1)
+        Dim seconds As Integer = 3
+        Dim Answer = ws.Popup("Web Goat by Alex Sample" & vbLf & vbCr & "Copyright 2014", seconds, "Welcome!", -1)
         Select Case Answer
             Case 1
                 ' The user clicked OK in the pop-up message box.
@@ -556,9 +555,9 @@ Partial Public Class Form1
 
         ' StatusText is taken as the target address; whatever it holds at that moment is passed to
         ' Navigate.
-        Dim i As String = WebBrowser1.StatusText 'gets url from status bar
+        Dim statusurl As String = WebBrowser1.StatusText 'gets url from status bar
         PictureBox29.Image = Image.FromFile("Inception.bmp")
-        WebBrowser1.Navigate(i) 'Loads new url in same window
+        WebBrowser1.Navigate(statusurl) 'Loads new url in same window
     End Sub
 
     Private Sub PictureBox23_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox23.Click

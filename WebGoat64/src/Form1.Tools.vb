@@ -168,8 +168,8 @@ Partial Public Class Form1
     Private Sub PictureBox20_Click(sender As Object, e As EventArgs) Handles PictureBox20.Click
         ' Opens the user's History special folder in the shell rather than a list inside the
         ' browser.
-        Dim searchfolder As String = Environment.GetFolderPath(Environment.SpecialFolder.History)
-        Process.Start(searchfolder)
+        Dim historyfolder As String = Environment.GetFolderPath(Environment.SpecialFolder.History)
+        Process.Start(historyfolder)
 
 
     End Sub
@@ -287,14 +287,13 @@ Partial Public Class Form1
         RichTextBox2.SendToBack()
     End Sub
     ''' <summary>
-    ''' The parameter shadows the WebBrowser1 field. Each call adds another DocumentCompleted
-    ''' handler, so call it once per browser.
+    ''' Each call adds another DocumentCompleted handler, so call it once per browser.
     ''' </summary>
-    Private Sub SuppressScriptErrorsOnly(ByVal WebBrowser1 As WebBrowser)
+    Private Sub SuppressScriptErrorsOnly(ByVal browser As WebBrowser)
         Try
             PictureBox39.Image = Image.FromFile("error.jpg")
-            WebBrowser1.ScriptErrorsSuppressed = True
-            AddHandler WebBrowser1.DocumentCompleted, AddressOf browser_DocumentCompleted
+            browser.ScriptErrorsSuppressed = True
+            AddHandler browser.DocumentCompleted, AddressOf browser_DocumentCompleted
         Catch
         End Try
     End Sub
@@ -323,7 +322,7 @@ Partial Public Class Form1
     ''' lblist must already be sized beyond the number of lines in the file.
     ''' </summary>
     Private Sub Refresh_lblist()
-        Dim stop1 As Integer
+        Dim i As Integer
         ListBox1.Items.Clear()
 
         If IO.File.Exists("lblist.txt") Then
@@ -354,9 +353,9 @@ Partial Public Class Form1
         urlstring = Replace(urlstring, Chr(34), Nothing)
 
 
-        For stop1 = 1 To totalurls
+        For i = 1 To totalurls
             ' An exact match empties urlstring, which keeps duplicates out of the file.
-            If lblist(stop1) = urlstring Then urlstring = ""
+            If lblist(i) = urlstring Then urlstring = ""
         Next
 
         If urlstring <> "" Then
@@ -377,7 +376,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
-        Dim stop1 As Integer
+        Dim i As Integer
         Try
             ' A one-character entry re-enables suggestions. While nolist is True, nothing below
             ' runs.
@@ -386,17 +385,17 @@ Partial Public Class Form1
             If newtext = True And Len(TextBox1.Text) > 1 Then newtext = False
             If newtext = True Then newtext = False
             ListBox1.Items.Clear()
-            firstchar = TextBox1.Text
-            For stop1 = 1 To totalurls
+            typedtext = TextBox1.Text
+            For i = 1 To totalurls
                 ' Each stored entry is shown when it begins with the text typed so far.
-                If Mid(lblist(stop1), 1, Len(firstchar)) = firstchar Then ListBox1.Items.Add(lblist(stop1))
+                If Mid(lblist(i), 1, Len(typedtext)) = typedtext Then ListBox1.Items.Add(lblist(i))
             Next
         Catch ex As Exception
         End Try
         ListBox1.Visible = True
 
     End Sub
-    Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox1.Click
+    Private Sub ListBox1_Click(sender As Object, e As EventArgs) Handles ListBox1.Click
         Try
             ListBox1.Visible = False
 
@@ -435,17 +434,17 @@ Partial Public Class Form1
 
         If e.KeyCode = Keys.F1 Then ' Attach Procedure to function key F1 
 
-            Dim SaveString As New SaveFileDialog() ' Save As Dialog will be shown 
+            Dim dlg As New SaveFileDialog() ' Save As Dialog will be shown 
             ' Initialise filter for rtf and text files 
-            SaveString.Filter = " txt files (*.txt)|*.txt| rtf files (*.rtf)|*.rtf| all files (*.*)|*.*" 'Set Filters
-            SaveString.FilterIndex = 1
+            dlg.Filter = " txt files (*.txt)|*.txt| rtf files (*.rtf)|*.rtf| all files (*.*)|*.*" 'Set Filters
+            dlg.FilterIndex = 1
             ' The dialog result is not checked. Cancel leaves FileName empty, so nothing is
             ' written, but the editor is still cleared and closed.
-            SaveString.ShowDialog()
+            dlg.ShowDialog()
 
-            If SaveString.FileName <> Nothing Then
+            If dlg.FileName <> Nothing Then
 
-                Using MyWriter As New System.IO.StreamWriter(SaveString.FileName)
+                Using MyWriter As New System.IO.StreamWriter(dlg.FileName)
                     MyWriter.Write(Me.RichTextBox1.Text)
                 End Using
 

@@ -91,7 +91,7 @@ Partial Public Class Form1
     Public deskpath As String = Environment.GetFolderPath(
         Environment.SpecialFolder.UserProfile) & "\Desktop\"
 
-    Public shitstring As String = String.Empty
+    Public shortcutstring As String = String.Empty
     Public originalzoom As Integer
 
     ''' <summary>
@@ -114,7 +114,7 @@ Partial Public Class Form1
     Public urlstring As String = String.Empty
     Public totalurls As Integer
 
-    Public firstchar As String = String.Empty
+    Public typedtext As String = String.Empty
     Public newtext As Boolean = False
     Public legiturl As Boolean = False
     Public nolist As Boolean = False
