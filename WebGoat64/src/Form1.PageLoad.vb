@@ -21,7 +21,7 @@ Partial Public Class Form1
         If init = False Then TextBox2.Text = "101"
 
         If newbrowser = False Then
-            url(history) = WebBrowser1.Url.AbsoluteUri.ToString
+            url(history) = WebBrowser1.Url.AbsoluteUri
             TextBox1.Text = url(history)
             ' Landing on this address or on about:blank steps back so neither stays as the shown
             ' page.
@@ -40,8 +40,7 @@ Partial Public Class Form1
         Zoom()
 
 #Region "Favicon"
-        Dim FaviconLink As String = ""
-        FaviconLink = (url(history) & "/favicon.ico")
+        Dim FaviconLink As String = url(history) & "/favicon.ico"
         SuppressScriptErrorsOnly(WebBrowser1)
         ' Any failure fetching the icon or decoding it as an image jumps to NoFavicon, which still
         ' sets the security icon and shows Inception.bmp instead.
@@ -72,9 +71,7 @@ NoFavicon:
 FaviconDone:
 #End Region
 
-        Dim enctext As String
-        enctext = WebBrowser1.EncryptionLevel.ToString
-        TextBox4.Text = "Enc = " + enctext
+        TextBox4.Text = "Enc = " + WebBrowser1.EncryptionLevel.ToString
 
         ' Runs only after the first completed page: marks start-up done, then restores the stored
         ' zoom into TextBox2.
@@ -108,12 +105,9 @@ FaviconDone:
         ReDim page(500)
         ReDim url(500)
 
-        Dim loaded As String = " "
-        Dim lastpage As String
         ' A missing or unreadable lastpage.txt leaves loadpage unchanged.
         On Error GoTo NoFile
-        lastpage = My.Computer.FileSystem.ReadAllText("lastpage.txt")
-        loadpage = lastpage
+        loadpage = My.Computer.FileSystem.ReadAllText("lastpage.txt")
 NoFile:
 
         TextBox2.Text = "100"
@@ -204,18 +198,16 @@ SkipOpenFromShortCut:
         zoomfactor = CStr(originalzoom)
         ' Only 1 to 999 percent is accepted; anything else resets to 100.
         If Val(zoomfactor) < 1 Or Val(zoomfactor) > 999 Then
-            originalzoom = CInt("100")
+            originalzoom = 100
             TextBox2.Text = CStr(originalzoom)
         End If
         zoomfactor = CStr(originalzoom)
         ' Any failure here, including the ActiveX instance not being ready, is ignored and leaves
         ' the current zoom.
         Try
-            Dim result As Object = Nothing
             zoompct = CInt(Val(zoomfactor))
             TrackBar1.Value = zoompct
-            Dim browserInstance As Object = WebBrowser1.ActiveXInstance
-            browserInstance.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_DODEFAULT, zoompct)
+            WebBrowser1.ActiveXInstance.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_DODEFAULT, zoompct)
         Catch ex As Exception
         End Try
     End Sub

@@ -52,13 +52,11 @@ Partial Public Class Form1
             zoomfactor = CStr(originalzoom)
         End If
         Try
-            Dim webbrowsercom
             ' Val gives a Double, which is rounded to a whole percent when stored in the Integer.
             Dim iZoom As Integer = Val(zoomfactor)
-            webbrowsercom = WebBrowser1.ActiveXInstance
             ' Late-bound call through the ActiveX object. Any failure is ignored, so typing in the
             ' box never raises an error.
-            webbrowsercom.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_DODEFAULT, iZoom)
+            WebBrowser1.ActiveXInstance.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_DODEFAULT, iZoom)
         Catch ex As Exception
         End Try
     End Sub
@@ -494,20 +492,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub OpenFromShortcut()
-        Dim i As Integer = 0
         Zoom()
-        For i = 1 To Len(args)
-            If Mid(args, i, 3) = "%20" Then
-                Dim temp As String
-                temp = Replace(args, "%20", " ", 1)
-                Dim temp2 = Mid(args, i + 3, Len(args) - i + 4)
-            End If
-        Next
         ' The fourth argument of Replace is the start position, not a count, so every double quote
         ' is removed; with start 1 nothing is cut from the front. A quoted "C:\fav\a b.url"
         ' becomes C:\fav\a b.url.
-        Dim temp4 As String = Replace(args, """", "", 1)
-        loadpage = temp4
+        loadpage = Replace(args, """", "", 1)
         MsgBox(loadpage)
         ' zoom.txt must exist in the current directory; its whole text becomes the zoom value.
         zoomfactor = My.Computer.FileSystem.ReadAllText("zoom.txt") ' Read the entire file into a string.

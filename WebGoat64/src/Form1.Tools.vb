@@ -45,7 +45,6 @@ Partial Public Class Form1
 
     Private Sub PictureBox36_Click(sender As Object, e As EventArgs) Handles PictureBox36.Click
         On Error Resume Next
-        Dim my_dir As String = picpath
         ' Image.FromFile and the text files below use relative names, so the current directory
         ' must be restored to path after the dialog.
         Directory.SetCurrentDirectory(picpath)
@@ -199,17 +198,13 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub ResetOriginalZoom(sender As Object, e As EventArgs) Handles TextBox2.DoubleClick
         ' A missing zoom.txt, or one that is not a whole number, leaves originalzoom as it was.
-        Dim ActiveXInstance As Object
         Try
             originalzoom = My.Computer.FileSystem.ReadAllText("zoom.txt")
-            ActiveXInstance = Nothing
-            ' Val then CInt, so a saved "125" gives 125 (125%).
-            zoompct = CInt(Val(originalzoom))
+            zoompct = originalzoom
             TrackBar1.Value = zoompct
             ' If the ActiveX instance or ExecWB throws, the zoom command is skipped, but
             ' TextBox2 and zoomfactor below are still updated.
-            ActiveXInstance = WebBrowser1.ActiveXInstance
-            ActiveXInstance.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_DODEFAULT, zoompct)
+            WebBrowser1.ActiveXInstance.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_DODEFAULT, zoompct)
         Catch ex As Exception
         End Try
 

@@ -94,10 +94,7 @@ Partial Public Class Form1
     Public shortcutstring As String = String.Empty
     Public originalzoom As Integer
 
-    ''' <summary>
-    ''' Nothing converts to False for a Boolean, so init starts False.
-    ''' </summary>
-    Public init As Boolean = Nothing
+    Public init As Boolean = False
 
     Public authfile As String = "cpuid.dll"
     Public testfile As String = "vfs.sys"
