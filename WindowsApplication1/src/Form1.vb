@@ -7,7 +7,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
-        Dim symbol, symbol1, head, tail, window, rev, bufferwindow, finalmessage As String
+        Dim symbol, symbol1, head, tail, window, finalmessage As String
         Dim midtail, total, ch, cls, keylen As Long
         Dim count, swap, k As Integer
         keytext = TextBox1.Text
@@ -18,7 +18,7 @@ Public Class Form1
             Me.Close()
             Exit Sub
         End If
-        Dim tempfile As String = "data.spm"
+        Dim datafile As String = "data.spm"
         Dim tempfile1 As String = "spm.tmp"
         k = Len(keytext)
         keylen = k
@@ -28,17 +28,15 @@ Public Class Form1
             keylen = keylen + ch
         Next
         ' No data.spm yet, or an empty one: the editor starts empty and Close and Save writes the file.
-        If Not My.Computer.FileSystem.FileExists(tempfile) OrElse FileLen(tempfile) = 0 Then Exit Sub
-        tail = My.Computer.FileSystem.ReadAllText(tempfile, System.Text.Encoding.UTF8)
-        Dim yo As Long = Len(tail)
+        If Not My.Computer.FileSystem.FileExists(datafile) OrElse FileLen(datafile) = 0 Then Exit Sub
+        tail = My.Computer.FileSystem.ReadAllText(datafile, System.Text.Encoding.UTF8)
+        Dim taillen As Long = Len(tail)
         window = tail
         cls = Len(window)
 
         head = String.Empty
         symbol = String.Empty
         symbol1 = String.Empty
-        rev = String.Empty
-        bufferwindow = String.Empty
         i = 0
         swap = CInt(cls / 2 + 0.1)
         Do
@@ -53,13 +51,13 @@ finish:
         finalmessage = StrReverse(head)
 
         Using writer As New System.IO.StreamWriter("tempfile.out")
-            For a As Long = 1 To yo
+            For a As Long = 1 To taillen
                 ch = Asc(Mid(finalmessage, a, 1))
-                total = 159 - Val(ch)
+                total = 159 - ch
                 If ch < 32 Then
                     total = ch
                 End If
-                writer.Write(Chr(total).ToString)
+                writer.Write(Chr(total))
             Next
         End Using
         Using MyReader As New Microsoft.VisualBasic.FileIO.
@@ -90,7 +88,7 @@ finish:
                         ' A wrong password gives codes beyond one byte; they wrap, so the text comes out
                         ' garbled instead of stopping SPM.
                         symbol = Chr(ch And 255)
-                        writer1.Write(symbol.ToString)
+                        writer1.Write(symbol)
                     Next string1
                 End Using
             Loop
@@ -115,7 +113,7 @@ finish:
             writer.Write(RichTextBox1.Text)
         End Using
         Dim tempfile1 As String = "spm.tmp"
-        Dim tempfile2 As String = "data.spm"
+        Dim datafile As String = "data.spm"
         keylen = Len(keytext)
         total = keylen
         Dim i As Long
@@ -136,11 +134,10 @@ finish:
                 buff1 = ""
                 If a = poslet Then buff1 = Hex(cls) & Hex(dposfinal)
                 If Not a = poslet Then buff1 = Hex(cls) & Hex(dposfinal) & ","
-                storecode.Write(buff1.ToString)
+                storecode.Write(buff1)
             Next
         End Using
         head = My.Computer.FileSystem.ReadAllText("tempfile.txt", System.Text.Encoding.UTF8)
-        poslet = Len(head)
         rev = StrReverse(head)
         window = rev
         cls = Len(window)
@@ -160,14 +157,14 @@ finish:
             bufferwindow = bufferwindow & symbol1
         Loop Until i = cls
         head = rev & bufferwindow
-        Using writer2 As New System.IO.StreamWriter(tempfile2)
+        Using writer2 As New System.IO.StreamWriter(datafile)
             For a As Integer = 1 To Len(head)
                 ch = Asc(Mid(head, a, 1))
-                total = 159 - Val(ch)
+                total = 159 - ch
                 If ch < 32 Then
                     total = ch
                 End If
-                writer2.Write(Chr(total).ToString)
+                writer2.Write(Chr(total))
             Next
         End Using
         My.Computer.FileSystem.DeleteFile("tempfile.txt")
@@ -178,7 +175,6 @@ finish:
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         On Error Resume Next
         My.Computer.FileSystem.DeleteFile("spm.tmp")
-        On Error Resume Next
         My.Computer.FileSystem.DeleteFile("tempfile.txt")
         Me.Close()
     End Sub
